@@ -1,0 +1,72 @@
+''' <summary>
+''' The designer wires ButtonClick when the control is double-clicked.
+''' </summary>
+<ComponentModel.DefaultEvent("ButtonClick")> Public Class xButton
+
+#Region "Eventos"
+
+    ''' <summary>
+    ''' No sender is passed, so one handler shared by several xButtons cannot tell which one was
+    ''' clicked.
+    ''' </summary>
+    Public Event ButtonClick()
+
+    Private Sub btDefault_Click(sender As Object, e As EventArgs) Handles btDefault.Click
+        RaiseEvent ButtonClick()
+    End Sub
+
+    Private Sub btDefault_MouseEnter(sender As Object, e As EventArgs) Handles btDefault.MouseEnter
+        ''REALCE NO BOTÃO < FEATURE 742 '
+        SetButtonMouseEnterLeaveAppearance(Me.btDefault, True)
+    End Sub
+
+    Private Sub btDefault_MouseLeave(sender As Object, e As EventArgs) Handles btDefault.MouseLeave
+        ''REALCE NO BOTÃO < FEATURE 742 '
+        SetButtonMouseEnterLeaveAppearance(Me.btDefault, False)
+    End Sub
+
+    Private Sub SetButtonMouseEnterLeaveAppearance(pButton As Button, pEntering As Boolean)
+        ''REALCE NO BOTÃO < FEATURE 742 '
+        If pEntering = True Then
+            pButton.FlatAppearance.BorderColor = Color.FromArgb(255, 51, 153, 255)
+        Else
+            ' Leaving always restores the Control colour, replacing any value set through
+            ' BorderColor.
+            pButton.FlatAppearance.BorderColor = Color.FromKnownColor(KnownColor.Control)
+        End If
+    End Sub
+
+#End Region
+
+#Region "Propriedades"
+
+    Public Property BorderColor() As Color
+        Get
+            Return Me.btDefault.FlatAppearance.BorderColor
+        End Get
+        Set(value As Color)
+            Me.btDefault.FlatAppearance.BorderColor = value
+        End Set
+    End Property
+
+    Public Property Imagem() As Image
+        Get
+            Return Me.btDefault.Image
+        End Get
+        Set(value As Image)
+            Me.btDefault.Image = value
+        End Set
+    End Property
+
+    Public Property Texto() As String
+        Get
+            Return Me.btDefault.Text
+        End Get
+        Set(value As String)
+            Me.btDefault.Text = value
+        End Set
+    End Property
+
+#End Region
+
+End Class
