@@ -40,4 +40,8 @@ Public Class frmMensagem
 
         TempoTotal += IntervaloChamadaRelogio
     End Sub
+
+    Private Sub btOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOk.Click
+        Me.Close()
+    End Sub
 End Class

@@ -79,7 +79,8 @@ Public Class ComponentesTestes
         Loop
         Assert.True(mensagem.btOk.Enabled)
         Assert.InRange(Now, limite.AddSeconds(-3.6), limite.AddSeconds(-0.5))
-        mensagem.Close()
+        mensagem.btOk.PerformClick()
+        Assert.False(mensagem.Visible)
     End Sub
 
     <Fact>
