@@ -94,7 +94,7 @@ Public Class RastreamentoTestes
 
     <Fact>
     Public Sub ImprimirAbreORelatorioOuAvisaQueNaoHaRegistros()
-        tela.btImprimir.PerformClick()
+        Assert.Equal("", Responder(Sub() tela.btImprimir.PerformClick()))
         Dim relatorio As frmRelatorio = tela.OwnedForms.OfType(Of frmRelatorio).Single()
         Assert.True(tela.Enabled)
         Assert.Equal("Relatório de Rastreamento", relatorio.Text)

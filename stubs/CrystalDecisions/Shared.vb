@@ -2,19 +2,12 @@
 Namespace [Shared]
 
     Public Enum ExportFormatType
-        NoFormat = 0
-        CrystalReport = 1
-        RichText = 2
-        WordForWindows = 3
         Excel = 4
         PortableDocFormat = 5
-        HTML32 = 6
-        HTML40 = 7
         ExcelRecord = 8
     End Enum
 
     Public Enum ExportDestinationType
-        NoDestination = 0
         DiskFile = 1
     End Enum
 
