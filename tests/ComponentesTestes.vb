@@ -39,6 +39,11 @@ Public Class ComponentesTestes
         Tecla(tela, Keys.Escape)
         Assert.True(tela.IsDisposed)
 
+        Dim parcial As New frmResultado("Parcial", {"Boa", "Ruim"}, {"SELECT 1 AS `um`", "SELECT * FROM `nao_existe`"})
+        parcial.Show(principal)
+        Assert.Contains("     Boa", parcial.TextBox1.Text)
+        Assert.DoesNotContain("Ruim", parcial.TextBox1.Text)
+
         Assert.Equal("Sem consultas para executar!", Responder(Sub() Call New frmResultado("Vazio", Nothing, Nothing).Show(principal)))
         Assert.Equal("ATENÇÃO! Os vetores de títulos e consultas possuem tamanhos diferentes!",
                      Responder(Sub() Call New frmResultado("Errado", {"Um"}, {"SELECT 1", "SELECT 2"}).Show(principal)))
