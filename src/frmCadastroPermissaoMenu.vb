@@ -355,6 +355,8 @@ Public Class frmCadastroPermissaoMenu
 
     Private Sub getNode(ByVal Node As TreeNode, ByVal nodeName As String, ByVal nodeVisible As Boolean)
         If Node.Name = nodeName Then
+            ' Mono raises AfterCheck only when the state changes; an unchanged node runs the cascade here.
+            If Node.Checked = nodeVisible Then tv_AfterCheck(Me.tvPermissoes, New TreeViewEventArgs(Node))
             Node.Checked = nodeVisible
         End If
     End Sub
