@@ -82,6 +82,8 @@ Namespace Windows.Forms
         Public Sub Zoom(ByVal pZoom As Integer)
             Dim percentual As Integer = If(pZoom <= 2, 100, pZoom)
             pTexto.Font = New Global.System.Drawing.Font(pTexto.Font.FontFamily, 9.0F * percentual / 100)
+            ' Mono gives the text box its one-line height when the font changes; laying out its page again makes it fill the page.
+            pTexto.Parent.PerformLayout()
         End Sub
 
         Public Sub PrintReport()
