@@ -2,6 +2,9 @@ Imports Modulos.classPrincipal
 Public Class frmIndicadorProgresso
 
     Public Sub New()
+        ' A caption before the designer sets FormBorderStyle, or Mono sizes the window without one
+        ' and the caption later takes its height out of the client area, hiding Label2.
+        Me.Text = "Aguardando..."
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()

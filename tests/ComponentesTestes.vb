@@ -53,6 +53,7 @@ Public Class ComponentesTestes
     Public Sub IndicadorDeProgressoEAguardeTravamODono()
         Dim progresso As New frmIndicadorProgresso
         progresso.Show(principal)
+        Assert.True(progresso.ClientRectangle.Contains(progresso.Label2.Bounds), progresso.ClientSize.ToString)
         Assert.False(principal.Enabled)
         progresso.SetText("Importando")
         progresso.SetTextLabel1("Arquivo 1")
