@@ -30,6 +30,9 @@
         Set(ByVal value As Integer)
             If value >= 0 Then
                 intMinimum = value
+                ' A Minimum above Maximum or Value brings them up to it.
+                intMaximum = Math.Max(intMaximum, value)
+                intValue = Math.Max(intValue, value)
                 Me.Refresh()
             Else
                 Throw New System.Exception("O valor '" & value.ToString() & "' não é válido para 'Minimum'. " & _
@@ -47,6 +50,9 @@
         Set(ByVal value As Integer)
             If value >= 0 Then
                 intMaximum = value
+                ' A Maximum below Minimum or Value brings them down to it.
+                intMinimum = Math.Min(intMinimum, value)
+                intValue = Math.Min(intValue, value)
                 Me.Refresh()
             Else
                 Throw New System.Exception("O valor '" & value.ToString() & "' não é válido para 'Maximum'. " & _
@@ -136,9 +142,9 @@
         Dim intY As Integer = Me.Location.Y
         Dim intWidth As Integer = Me.Width
         Dim intHeight As Integer = Me.Height
-        ' Pixels per unit. With a client width of 98 and a range of 0 to 100, each unit is 0.99
-        ' px, so Value 50 fills 49.5 px.
-        Dim intIncrement As Single = (Me.ClientSize.Width + 1) / (Maximum - Minimum)
+        ' Pixels per unit. With a client width of 98 and a range of 0 to 100, each unit is 0.98
+        ' px, so Value 50 fills 49 px. An empty range fills nothing.
+        Dim intIncrement As Double = Me.ClientSize.Width / Math.Max(Maximum - Minimum, 1)
         Dim intScaleWidth As Single = (intIncrement * (intValue - intMinimum))
 
         ' Drawing is clipped to the client area, so filling the outer Width and Height covers it
@@ -163,8 +169,8 @@
 
         ' Desenha o texto de progresso percentuais
         If blnShowProgressText Then
-            ' The percentage comes from the filled width, not from Value directly. 49.5 of 98 px
-            ' gives 50.5, which is truncated to 50%.
+            ' The percentage comes from the filled width, not from Value directly. 49 of 98 px
+            ' gives 50%.
             Dim strText As String = System.Math.Truncate(100 * intScaleWidth / Me.ClientSize.Width).ToString() & "%"
             textSize = e.Graphics.MeasureString(strText, Me.Font)
             ' Centred on the outer size and raised by one pixel.

@@ -107,6 +107,18 @@ Public Class ComponentesTestes
             Assert.Equal(Color.LimeGreen.ToArgb, imagem.GetPixel(10, 18).ToArgb)
             Assert.Equal(Color.LightGray.ToArgb, imagem.GetPixel(90, 18).ToArgb)
             Assert.Contains(Enumerable.Range(40, 20).Select(Function(x) imagem.GetPixel(x, 11)), Function(c) c.GetBrightness < 0.3)
+
+            ' A full bar ends at the client's edge and reads as a full bar of one step does.
+            barra.Maximum = 43
+            barra.Value = 43
+            barra.DrawToBitmap(imagem, New Rectangle(0, 0, 100, 23))
+            Assert.Equal(Color.LightGray.ToArgb, imagem.GetPixel(barra.ClientSize.Width, 18).ToArgb)
+            barra.Maximum = 1
+            Assert.Equal(1, barra.Value)
+            Using umPasso As New Bitmap(100, 23)
+                barra.DrawToBitmap(umPasso, New Rectangle(0, 0, 100, 23))
+                Assert.True(Enumerable.Range(0, 2300).All(Function(i) imagem.GetPixel(i Mod 100, i \ 100) = umPasso.GetPixel(i Mod 100, i \ 100)))
+            End Using
         End Using
 
         Dim botao As New xButton
