@@ -189,9 +189,7 @@ Public Class frmCadastroPermissaoMenu
                     If rs2.RecordCount > 0 Then
                         Do While rs2.EOF = False
                             ' Stored rows are matched to nodes by Name, not by id_detalhe. Each
-                            ' assignment fires AfterCheck and also sets that node's children and
-                            ' ancestors, so when rows disagree, the row read last decides the
-                            ' state.
+                            ' row sets only its own node, so the profile comes back as saved.
                             getTree(Me.tvPermissoes.Nodes, rs2.Fields("name").Value.ToString, rs2.Fields("habilitado").Value)
 
                             rs2.MoveNext()
@@ -355,9 +353,12 @@ Public Class frmCadastroPermissaoMenu
 
     Private Sub getNode(ByVal Node As TreeNode, ByVal nodeName As String, ByVal nodeVisible As Boolean)
         If Node.Name = nodeName Then
-            ' Mono raises AfterCheck only when the state changes; an unchanged node runs the cascade here.
-            If Node.Checked = nodeVisible Then tv_AfterCheck(Me.tvPermissoes, New TreeViewEventArgs(Node))
+            ' The tick cascade stays off, or a row would also set the node's children and ancestors.
+            bChildTrigger = False
+            bParentTrigger = False
             Node.Checked = nodeVisible
+            bChildTrigger = True
+            bParentTrigger = True
         End If
     End Sub
 

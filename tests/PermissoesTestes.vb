@@ -80,18 +80,16 @@ Public Class PermissoesTestes
 
     <Fact>
     Public Sub CodigoDigitadoTrazOPerfilEDesconhecidoLimpa()
+        ' Sistema ticked with Configurações, while its later children are not.
         Dim id As Integer = SalvarPerfil("Operador")
-        ' Sistema's last child ticked after an unticked one: its row must tick Sistema again.
-        No("mnuRastreamento").Checked = True
-        Assert.Equal("Perfil gravado com sucesso!", Responder(Sub() tela.btSalvar.PerformClick()))
         tela.btNovo.PerformClick()
 
         tela.txtCodigo.Text = CStr(id)
         Tecla(tela.txtCodigo, Keys.Enter)
         Assert.Equal(Format(id, "00000"), tela.txtCodigo.Text)
         Assert.Equal("Operador", tela.txtDescricao.Text)
-        Assert.True(No("mnuConfiguracoes").Checked And No("mnuRastreamento").Checked And No("mnuSistema").Checked)
-        Assert.False(No("mnuPerfis").Checked Or No("mnuSeparador").Checked)
+        Assert.True(No("mnuConfiguracoes").Checked And No("mnuSistema").Checked)
+        Assert.False(No("mnuPerfis").Checked Or No("mnuSeparador").Checked Or No("mnuRastreamento").Checked)
 
         tela.txtCodigo.Text = CStr(id + 1)
         Tecla(tela.txtCodigo, Keys.Enter)
