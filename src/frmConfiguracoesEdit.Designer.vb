@@ -64,7 +64,7 @@ Partial Class frmConfiguracoesEdit
         '
         'btOk
         '
-        Me.btOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btOk.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btOk.Location = New System.Drawing.Point(157, 103)
         Me.btOk.Name = "btOk"
         Me.btOk.Size = New System.Drawing.Size(75, 23)

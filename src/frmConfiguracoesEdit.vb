@@ -103,24 +103,34 @@ Public Class frmConfiguracoesEdit
 
 
         'validar
-        Select Case tipoParametro
-            Case "String"
-                Me.txtValor.Text = Me.txtValor.Text
-            Case "Número Inteiro"
-                ' Converting and writing back normalizes the text, e.g. "0042" is stored as "42".
-                ' Empty or non-numeric text throws here, before anything is saved.
-                Me.txtValor.Text = CInt(Me.txtValor.Text)
-            Case "Número Real"
-                ' CDbl parses with the current culture's decimal separator.
-                Me.txtValor.Text = CDbl(Me.txtValor.Text)
-            ' Any type other than the three above is stored as "True" or "False".
-            Case Else
-                If rbTrue.Checked Then
-                    Me.txtValor.Text = "True"
-                Else
-                    Me.txtValor.Text = "False"
-                End If
-        End Select
+        Try
+            Select Case tipoParametro
+                Case "String"
+                    Me.txtValor.Text = Me.txtValor.Text
+                Case "Número Inteiro"
+                    ' Converting and writing back normalizes the text, e.g. "0042" is stored as "42".
+                    ' Empty or non-numeric text throws here, before anything is saved.
+                    Me.txtValor.Text = CInt(Me.txtValor.Text)
+                Case "Número Real"
+                    ' CDbl parses with the current culture's decimal separator.
+                    Me.txtValor.Text = CDbl(Me.txtValor.Text)
+                ' Any type other than the three above is stored as "True" or "False".
+                Case Else
+                    If Not novoParametro Then
+                        ' An existing value is typed in txtValor, since Load hides the radio buttons.
+                        Me.txtValor.Text = CBool(Me.txtValor.Text)
+                    ElseIf rbTrue.Checked Then
+                        Me.txtValor.Text = "True"
+                    Else
+                        Me.txtValor.Text = "False"
+                    End If
+            End Select
+        Catch ex As Exception
+            ' The dialog stays open, so the value can be corrected.
+            MsgBox("O valor informado não é válido para o tipo " & tipoParametro & "!", MsgBoxStyle.Exclamation)
+            Me.txtValor.Select()
+            Exit Sub
+        End Try
 
         ' txtParametro is filled only for a new parameter; these three values go to the owner in
         ' the order name, type, value.
@@ -153,6 +163,9 @@ Public Class frmConfiguracoesEdit
             End If
         End If
 
+        ' Set here once the value is saved, not on btOk: Mono closes a modal form as soon as a
+        ' button sets its result, before this handler runs.
+        Me.DialogResult = DialogResult.OK
         Me.Close()
 
     End Sub

@@ -62,20 +62,39 @@ Public Class ConfiguracoesTestes
         Assert.Equal("7", edicao.txtValor.Text)
         edicao.txtValor.Text = "0042"
         edicao.btOk.PerformClick()
+        Assert.Equal(DialogResult.OK, edicao.DialogResult)
         Assert.True(tela.Enabled)
         Assert.Equal({"42|5"}, Consultar("SELECT `valor`, `valor_padrao` FROM `configuracoes` WHERE `nome` = 'b.inteiro'"))
         Assert.Equal("b.inteiro|Modificado|Número Inteiro|42", Linhas()(1))
 
         edicao = Editar(tela.MenuEditar)
+        edicao.txtValor.Text = ""
+        Assert.Equal("O valor informado não é válido para o tipo Número Inteiro!", Responder(Sub() edicao.btOk.PerformClick()))
+        Assert.True(edicao.Visible)
         edicao.txtValor.Text = "5"
         edicao.btOk.PerformClick()
         Assert.Equal("b.inteiro|Padrão|Número Inteiro|5", Linhas()(1))
         Assert.False(Item("b.inteiro").Font.Bold)
 
+        ' A program may open the dialog on a Boolean too, where the value is typed, and wait for OK.
         Item("d.flag")
-        tela.MenuEditar.PerformClick()
-        Assert.Equal("d.flag|Modificado|Boolean|False", Linhas()(3))
+        Dim booleano As New frmConfiguracoesEdit With {.pLvParametros = tela.lvParametros, .nomeParametro = "d.flag", .tipoParametro = "Boolean"}
+        Dim mensagens As New List(Of String)
+        Dim relogio As New Timer With {.Interval = 100}
+        AddHandler relogio.Tick, Sub()
+                                     relogio.Stop()
+                                     booleano.txtValor.Text = If(mensagens.Count = 0, "talvez", "False")
+                                     mensagens.Add(Responder(Sub() booleano.btOk.PerformClick()))
+                                     If booleano.Visible Then relogio.Start()
+                                 End Sub
+        relogio.Start()
+        Assert.Equal(DialogResult.OK, booleano.ShowDialog(tela))
+        Assert.Equal({"O valor informado não é válido para o tipo Boolean!", ""}, mensagens)
         Assert.Equal({"False"}, Consultar("SELECT `valor` FROM `configuracoes` WHERE `nome` = 'd.flag'"))
+
+        tela.MenuEditar.PerformClick()
+        Assert.Equal("d.flag|Padrão|Boolean|True", Linhas()(3))
+        Assert.Equal({"True"}, Consultar("SELECT `valor` FROM `configuracoes` WHERE `nome` = 'd.flag'"))
     End Sub
 
     <Fact>
