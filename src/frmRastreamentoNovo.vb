@@ -187,15 +187,16 @@ Public Class frmRastreamentoNovo
         Dim rs As New ADODB.Recordset
         Dim rsmostrar As New ADODB.Recordset
         Dim resultado As ADODB.Recordset
-        ' Dropping first means CREATE TABLE does not fail on a table left from an earlier run. The
-        ' same statement runs again after the rows are read.
-        Dim str_DropTable As String = "DROP TABLE IF EXISTS `nss`.`rastreamento_temp`"
+        ' The work table is TEMPORARY, so each connection, and so each user, has its own. Dropping
+        ' first means CREATE TABLE does not fail on a table left from an earlier run. The same
+        ' statement runs again after the rows are read.
+        Dim str_DropTable As String = "DROP TEMPORARY TABLE IF EXISTS `nss`.`rastreamento_temp`"
         Dim strsql As String
         Dim str_descri, str_descri_inserir As String
         Dim i_id As Integer
         Dim i_linhas As Integer
         classMySQL.Executar(str_DropTable, True, True, 0)
-        strsql = "CREATE TABLE `nss`.`rastreamento_temp` ( "
+        strsql = "CREATE TEMPORARY TABLE `nss`.`rastreamento_temp` ( "
         strsql &= "`id` int(11) NOT NULL, "
         strsql &= "`descricao` text NULL); "
         classMySQL.Executar(strsql, True, True, 0)
@@ -236,11 +237,8 @@ Public Class frmRastreamentoNovo
     End Function
     Private Function GetStringFromByteArray(ByVal pByteString() As Byte) As String
         Dim sTemp As String = ""
-        ' Each byte becomes one character through Chr, so multi-byte characters show as several
-        ' characters.
-        For i As Integer = 0 To pByteString.Length - 1
-            sTemp = sTemp & Chr(pByteString(i))
-        Next i
+        ' The bytes are UTF-8 text, as the screen's convert(... USING utf8) reads them.
+        sTemp = System.Text.Encoding.UTF8.GetString(pByteString)
 
         GetStringFromByteArray = sTemp
 

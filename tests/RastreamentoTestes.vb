@@ -20,7 +20,7 @@ Public Class RastreamentoTestes
         For Each linha As String In {"CURDATE() + INTERVAL 10 HOUR, 'vendas', 'clientes', 'I', 5, 'ana', 'Nome: Ana|Cidade: Recife|', 'PC-01', '00:11:22:33:44:55', '1.0'",
                                      "CURDATE() - INTERVAL 15 HOUR, 'vendas', 'pedidos', 'U', 7, 'bruno', 'Pedido: 10|Valor: 20|', 'PC-02', 'AA:BB:CC:DD:EE:FF', '1.1'",
                                      "CURDATE() + INTERVAL 11 HOUR, 'vendas', 'pedidos', 'D', 5, 'ana', 'Pedido: 11|', 'PC-01', '00:11:22:33:44:55', '1.0'",
-                                     "CURDATE() + INTERVAL 12 HOUR, 'estoque', 'produtos', 'U', 7, 'bruno', 'Produto: 3|Saldo: 9|', 'PC-02', 'AA:BB:CC:DD:EE:FF', '1.1'",
+                                     "CURDATE() + INTERVAL 12 HOUR, 'estoque', 'produtos', 'U', 7, 'bruno', 'Produto: Pão|Saldo: 9|', 'PC-02', 'AA:BB:CC:DD:EE:FF', '1.1'",
                                      "CURDATE() - INTERVAL 10 DAY, 'vendas', 'clientes', 'I', 5, 'ana', 'Antigo|', 'PC-01', '00:11:22:33:44:55', '0.9'"}
             Dim v As String() = linha.Split(New String() {", "}, StringSplitOptions.None)
             Executar("INSERT INTO `nss`.`rastreamento` (`data_hora`, `banco`, `tabela`, `tipo`, `cod_usuario`, `login_usuario`, `descricao`, `nome_computador`, `mac_address`, `versao`) " &
@@ -94,7 +94,11 @@ Public Class RastreamentoTestes
 
     <Fact>
     Public Sub ImprimirAbreORelatorioOuAvisaQueNaoHaRegistros()
+        ' Another user's report, midway, holds a work table of the same name.
+        Executar("CREATE OR REPLACE TABLE `nss`.`rastreamento_temp` SELECT 99 AS `id`, 'Outro usuário' AS `descricao`")
         Assert.Equal("", Responder(Sub() tela.btImprimir.PerformClick()))
+        Assert.Equal({"99|Outro usuário"}, Consultar("SELECT * FROM `nss`.`rastreamento_temp`"))
+        Executar("DROP TABLE `nss`.`rastreamento_temp`")
         Dim relatorio As frmRelatorio = tela.OwnedForms.OfType(Of frmRelatorio).Single()
         Assert.True(tela.Enabled)
         Assert.Equal("Relatório de Rastreamento", relatorio.Text)
@@ -104,7 +108,8 @@ Public Class RastreamentoTestes
         Dim texto As String = File.ReadAllText(arquivo)
         Assert.Contains("Relatório de Rastreamento | ", texto)
         Assert.Contains(" | Cidade: Recife" & Environment.NewLine, texto)
-        Assert.Contains(" | Produto: 3" & Environment.NewLine, texto)
+        Assert.Contains(" | Produto: Pão" & Environment.NewLine, texto)
+        Assert.DoesNotContain("Outro usuário", texto)
         Assert.Equal(4, texto.Split(ChrW(10)).Count(Function(l) l.TrimEnd.EndsWith(" | ana") Or l.TrimEnd.EndsWith(" | bruno")))
 
         tela.txtDataInicial.Value = Today.AddDays(5)
