@@ -125,10 +125,12 @@ Public Class frmCadastroPermissaoMenu
 
                         classMySQL.Executar(strSQL, True, True, 0)
                     End If
+                    rsCount2.Close()
                 End If
 
                 MsgBox("Perfil excluído com sucesso!", MsgBoxStyle.Information)
             End If
+            rsCount.Close()
         End If
     End Sub
 
@@ -195,6 +197,7 @@ Public Class frmCadastroPermissaoMenu
                             rs2.MoveNext()
                         Loop
                     End If
+                    rs2.Close()
                 End If
             Else
                 ' An unknown code clears the screen. If the query itself fails, the fields are
@@ -203,6 +206,7 @@ Public Class frmCadastroPermissaoMenu
                 txtDescricao.Clear()
                 tvPermissoes.Nodes.Clear()
             End If
+            rs.Close()
         End If
 
         txtCodigo.SelectAll()

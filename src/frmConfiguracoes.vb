@@ -83,6 +83,7 @@ Public Class frmConfiguracoes
                     rs.MoveNext()
                 End While
             End If
+            rs.Close()
         End If
     End Sub
 

@@ -30,9 +30,8 @@
         If pEntering = True Then
             pButton.FlatAppearance.BorderColor = Color.FromArgb(255, 51, 153, 255)
         Else
-            ' Leaving always restores the Control colour, replacing any value set through
-            ' BorderColor.
-            pButton.FlatAppearance.BorderColor = Color.FromKnownColor(KnownColor.Control)
+            ' Leaving restores the colour set through BorderColor, by default the Control colour.
+            pButton.FlatAppearance.BorderColor = clrBorderColor
         End If
     End Sub
 
@@ -40,11 +39,14 @@
 
 #Region "Propriedades"
 
+    Private clrBorderColor As Color = Color.FromKnownColor(KnownColor.Control)
+
     Public Property BorderColor() As Color
         Get
             Return Me.btDefault.FlatAppearance.BorderColor
         End Get
         Set(value As Color)
+            clrBorderColor = value
             Me.btDefault.FlatAppearance.BorderColor = value
         End Set
     End Property
