@@ -8,7 +8,7 @@
     Dim intMinimum As Integer = 0
     Dim intMaximum As Integer = 100
     Dim intValue As Integer = 0
-    Dim clrBgColor As Color = Color.LimeGreen
+    Dim clrProgressBarColor As Color = Color.LimeGreen
     Dim clrProgressTextColor As Color = Color.Black
     Dim blnShowProgressText As Boolean = True
     Dim blnShowReflection As Boolean = True
@@ -82,10 +82,10 @@
     <ComponentModel.DefaultValue(GetType(Color), "50, 205, 50")> Property ProgressBarColor() As Color
         ' Obtém ou define a cor da barra de progresso
         Get
-            Return clrBgColor
+            Return clrProgressBarColor
         End Get
         Set(ByVal value As Color)
-            clrBgColor = value
+            clrProgressBarColor = value
             Me.Refresh()
         End Set
     End Property
@@ -144,15 +144,15 @@
         Dim intHeight As Integer = Me.Height
         ' Pixels per unit. With a client width of 98 and a range of 0 to 100, each unit is 0.98
         ' px, so Value 50 fills 49 px. An empty range fills nothing.
-        Dim intIncrement As Double = Me.ClientSize.Width / Math.Max(Maximum - Minimum, 1)
-        Dim intScaleWidth As Single = (intIncrement * (intValue - intMinimum))
+        Dim dblIncrement As Double = Me.ClientSize.Width / Math.Max(Maximum - Minimum, 1)
+        Dim sngScaleWidth As Single = (dblIncrement * (intValue - intMinimum))
 
         ' Drawing is clipped to the client area, so filling the outer Width and Height covers it
         ' completely.
         e.Graphics.FillRectangle(New SolidBrush(Color.LightGray), 0, 0, intWidth, intHeight)
 
         ' Desenha a barra verde
-        e.Graphics.FillRectangle(New SolidBrush(clrBgColor), 0, 0, intScaleWidth, intHeight)
+        e.Graphics.FillRectangle(New SolidBrush(clrProgressBarColor), 0, 0, sngScaleWidth, intHeight)
 
         ' Desenha o efeito de reflexo
         If blnShowReflection Then
@@ -171,7 +171,7 @@
         If blnShowProgressText Then
             ' The percentage comes from the filled width, not from Value directly. 49 of 98 px
             ' gives 50%.
-            Dim strText As String = System.Math.Truncate(100 * intScaleWidth / Me.ClientSize.Width).ToString() & "%"
+            Dim strText As String = System.Math.Truncate(100 * sngScaleWidth / Me.ClientSize.Width).ToString() & "%"
             textSize = e.Graphics.MeasureString(strText, Me.Font)
             ' Centred on the outer size and raised by one pixel.
             e.Graphics.DrawString(strText, Me.Font, New SolidBrush(clrProgressTextColor), (intWidth / 2) - (textSize.Width / 2), (intHeight / 2) - (textSize.Height / 2) - 1)

@@ -27,7 +27,7 @@ Partial Class frmConfiguracoesEdit
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.txtValor = New System.Windows.Forms.TextBox
         Me.btOk = New System.Windows.Forms.Button
-        Me.ctCancelar = New System.Windows.Forms.Button
+        Me.btCancelar = New System.Windows.Forms.Button
         Me.txtParametro = New System.Windows.Forms.TextBox
         Me.labelTituloParametro = New System.Windows.Forms.Label
         Me.labelTituloValor = New System.Windows.Forms.Label
@@ -72,15 +72,15 @@ Partial Class frmConfiguracoesEdit
         Me.btOk.Text = "OK"
         Me.btOk.UseVisualStyleBackColor = True
         '
-        'ctCancelar
+        'btCancelar
         '
-        Me.ctCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.ctCancelar.Location = New System.Drawing.Point(238, 103)
-        Me.ctCancelar.Name = "ctCancelar"
-        Me.ctCancelar.Size = New System.Drawing.Size(75, 23)
-        Me.ctCancelar.TabIndex = 3
-        Me.ctCancelar.Text = "Cancelar"
-        Me.ctCancelar.UseVisualStyleBackColor = True
+        Me.btCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btCancelar.Location = New System.Drawing.Point(238, 103)
+        Me.btCancelar.Name = "btCancelar"
+        Me.btCancelar.Size = New System.Drawing.Size(75, 23)
+        Me.btCancelar.TabIndex = 3
+        Me.btCancelar.Text = "Cancelar"
+        Me.btCancelar.UseVisualStyleBackColor = True
         '
         'txtParametro
         '
@@ -134,11 +134,11 @@ Partial Class frmConfiguracoesEdit
         Me.AcceptButton = Me.btOk
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.ctCancelar
+        Me.CancelButton = Me.btCancelar
         Me.ClientSize = New System.Drawing.Size(325, 138)
         Me.Controls.Add(Me.rbFalse)
         Me.Controls.Add(Me.rbTrue)
-        Me.Controls.Add(Me.ctCancelar)
+        Me.Controls.Add(Me.btCancelar)
         Me.Controls.Add(Me.btOk)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.labelParametro)
@@ -162,7 +162,7 @@ Partial Class frmConfiguracoesEdit
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents txtValor As System.Windows.Forms.TextBox
     Friend WithEvents btOk As System.Windows.Forms.Button
-    Friend WithEvents ctCancelar As System.Windows.Forms.Button
+    Friend WithEvents btCancelar As System.Windows.Forms.Button
     Friend WithEvents txtParametro As System.Windows.Forms.TextBox
     Friend WithEvents labelTituloParametro As System.Windows.Forms.Label
     Friend WithEvents labelTituloValor As System.Windows.Forms.Label

@@ -92,8 +92,8 @@ Public Class frmConfiguracoesEdit
 
     End Sub
 
-    Private Sub ctCancelar_Click(ByVal sender As System.Object, _
-        ByVal e As System.EventArgs) Handles ctCancelar.Click
+    Private Sub btCancelar_Click(ByVal sender As System.Object, _
+        ByVal e As System.EventArgs) Handles btCancelar.Click
         Me.Close()
     End Sub
 

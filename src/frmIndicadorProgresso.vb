@@ -28,7 +28,7 @@ Public Class frmIndicadorProgresso
         MyBase.Dispose()
     End Sub
 
-    Private Sub frmDownload_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmIndicadorProgresso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not Owner Is Nothing Then
             ' The parent stays disabled until FormClosed, so the user cannot act on it while
             ' progress is shown.

@@ -10,7 +10,7 @@ Public Class frmRastreamentoNovo
         Me.Close()
     End Sub
 
-    Private Sub frmRelChamado_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRastreamentoNovo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LimparForm(Me)
         CarregarCmbBancoDados()
     End Sub
@@ -115,7 +115,7 @@ Public Class frmRastreamentoNovo
         Dim strSql As String = ""
         Dim rs As New ADODB.Recordset
         Dim aguarde As frmAguarde
-        Dim wharcod As String
+        Dim strWhereTipo As String
         strSql = "SELECT id, data_hora, banco, decode(descricao,'<CHAVE_DECODE>') as descri, tabela, tipo, cod_usuario, login_usuario "
         strSql = strSql & "FROM nss.rastreamento "
         ' Both sides are compared as yyyy-MM-dd day strings, so the whole final day is included.
@@ -125,25 +125,25 @@ Public Class frmRastreamentoNovo
         If cmbTabela.SelectedIndex > 0 Then strSql = strSql & " AND tabela = """ & EscaparSql(cmbTabela.Text) & """ "
         If txtCodigoUsuario.Text.Trim.Length > 0 Then strSql = strSql & " AND cod_usuario = """ & EscaparSql(txtCodigoUsuario.Text) & """ "
         If chkInsert.Checked Or chkUpdate.Checked Or chkDelete.Checked Then
-            wharcod = " AND ("
+            strWhereTipo = " AND ("
             If chkInsert.Checked Then
-                wharcod = wharcod & " tipo = 'I' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'I' OR "
             End If
             If chkUpdate.Checked Then
-                wharcod = wharcod & " tipo = 'U' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'U' OR "
             End If
             If chkDelete.Checked Then
-                wharcod = wharcod & " tipo = 'D' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'D' OR "
             End If
             ' Removes the last three characters, the "OR " after the final type, before closing
             ' the parenthesis. With only Insert checked, " AND ( tipo = 'I' OR " becomes " AND (
             ' tipo = 'I' )". If no box is checked, no type filter is added and all types are
             ' listed.
-            wharcod = Mid(wharcod, 1, wharcod.Length - 3) & ")"
+            strWhereTipo = Mid(strWhereTipo, 1, strWhereTipo.Length - 3) & ")"
         Else
-            wharcod = ""
+            strWhereTipo = ""
         End If
-        strSql = strSql & wharcod
+        strSql = strSql & strWhereTipo
         strSql = strSql & " ORDER BY data_hora"
         ' The form stays disabled until the query and report are done. Every exit path, including
         ' a failed report load, must enable it again and close aguarde.
@@ -194,7 +194,7 @@ Public Class frmRastreamentoNovo
         Dim strsql As String
         Dim str_descri, str_descri_inserir As String
         Dim i_id As Integer
-        Dim i_linhas As Integer
+        Dim i_tamanho As Integer
         classMySQL.Executar(str_DropTable, True, True, 0)
         strsql = "CREATE TEMPORARY TABLE `nss`.`rastreamento_temp` ( "
         strsql &= "`id` int(11) NOT NULL, "
@@ -208,10 +208,10 @@ Public Class frmRastreamentoNovo
             ' it is turned from bytes into a string here.
             str_descri = GetStringFromByteArray(rs.Fields("descri").Value) & ""
             str_descri_inserir = ""
-            i_linhas = str_descri.Length
+            i_tamanho = str_descri.Length
             ' The description is split on "|". A segment is written only when its closing pipe is
             ' reached, so any text after the last pipe is not stored.
-            For i As Integer = 1 To i_linhas
+            For i As Integer = 1 To i_tamanho
                 If Mid(str_descri, i, 1) = "|" Then
                     'DBA - Inserir na tabela a substring que começa depois do pipeline e dura ate antes do proximo
                     'DBA - Comando de inserir
@@ -258,7 +258,7 @@ Public Class frmRastreamentoNovo
     End Sub
 
     Private Sub btVisualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btVisualizar.Click
-        Dim strSql, wharcod As String
+        Dim strSql, strWhereTipo As String
         Dim rs As New ADODB.Recordset
         Dim id As Integer
         Dim str_data, str_banco, str_tabela, str_tipo, str_cod_usuario, str_login_usuario As String
@@ -275,22 +275,22 @@ Public Class frmRastreamentoNovo
         If cmbTabela.SelectedIndex > 0 Then strSql = strSql & " AND tabela = """ & EscaparSql(cmbTabela.Text) & """ "
         If txtCodigoUsuario.Text.Trim.Length > 0 Then strSql = strSql & " AND cod_usuario = """ & EscaparSql(txtCodigoUsuario.Text) & """ "
         If chkInsert.Checked Or chkUpdate.Checked Or chkDelete.Checked Then
-            wharcod = " AND ("
+            strWhereTipo = " AND ("
             If chkInsert.Checked Then
-                wharcod = wharcod & " tipo = 'I' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'I' OR "
             End If
             If chkUpdate.Checked Then
-                wharcod = wharcod & " tipo = 'U' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'U' OR "
             End If
             If chkDelete.Checked Then
-                wharcod = wharcod & " tipo = 'D' OR "
+                strWhereTipo = strWhereTipo & " tipo = 'D' OR "
             End If
             ' This is the same trimming as in Imprimir. With no box checked, every type is listed.
-            wharcod = Mid(wharcod, 1, wharcod.Length - 3) & ")"
+            strWhereTipo = Mid(strWhereTipo, 1, strWhereTipo.Length - 3) & ")"
         Else
-            wharcod = ""
+            strWhereTipo = ""
         End If
-        strSql = strSql & wharcod
+        strSql = strSql & strWhereTipo
         strSql = strSql & " ORDER BY data_hora"
         ' Both lists are cleared so the details of an old selection are not left showing.
         lvRast.Items.Clear()

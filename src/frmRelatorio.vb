@@ -172,7 +172,7 @@ Public Class frmRelatorio
         End If
     End Sub
 
-    Private Sub frmReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRelatorio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         crViewer.ReportSource() = cryRpt
 
         Me.HideCrystalViewerTab()
