@@ -16,17 +16,15 @@
     End Sub
 
     Private Sub btDefault_MouseEnter(sender As Object, e As EventArgs) Handles btDefault.MouseEnter
-        ''REALCE NO BOTÃO < FEATURE 742 '
         SetButtonMouseEnterLeaveAppearance(Me.btDefault, True)
     End Sub
 
     Private Sub btDefault_MouseLeave(sender As Object, e As EventArgs) Handles btDefault.MouseLeave
-        ''REALCE NO BOTÃO < FEATURE 742 '
         SetButtonMouseEnterLeaveAppearance(Me.btDefault, False)
     End Sub
 
     Private Sub SetButtonMouseEnterLeaveAppearance(pButton As Button, pEntering As Boolean)
-        ''REALCE NO BOTÃO < FEATURE 742 '
+        ' Realce no botão
         If pEntering = True Then
             pButton.FlatAppearance.BorderColor = Color.FromArgb(255, 51, 153, 255)
         Else
