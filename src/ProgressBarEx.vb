@@ -138,8 +138,6 @@
     ' =============================================================
     Private Sub ProgressBarEx_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
 
-        Dim intX As Integer = Me.Location.X
-        Dim intY As Integer = Me.Location.Y
         Dim intWidth As Integer = Me.Width
         Dim intHeight As Integer = Me.Height
         ' Pixels per unit. With a client width of 98 and a range of 0 to 100, each unit is 0.98

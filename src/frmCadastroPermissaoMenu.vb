@@ -309,7 +309,7 @@ Public Class frmCadastroPermissaoMenu
         Dim checked As Boolean = Node.Checked
 
         Try
-            If Node.Parent Is Nothing = True Then
+            If Node.Parent Is Nothing Then
                 parenttag = -1
             Else
                 ' Top-level nodes are stored with parent_id -1. Children store their parent's tag,

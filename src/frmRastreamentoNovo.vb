@@ -186,7 +186,6 @@ Public Class frmRastreamentoNovo
     Private Function MontarDescricao(ByVal sql_parametro As String) As ADODB.Recordset
         Dim rs As New ADODB.Recordset
         Dim rsmostrar As New ADODB.Recordset
-        Dim resultado As ADODB.Recordset
         ' The work table is TEMPORARY, so each connection, and so each user, has its own. Dropping
         ' first means CREATE TABLE does not fail on a table left from an earlier run. The same
         ' statement runs again after the rows are read.
@@ -229,18 +228,14 @@ Public Class frmRastreamentoNovo
         Loop 'While loop 
         ' The rows are read into rsmostrar before the table is dropped again.
         classMySQL.Consultar("SELECT id, descricao FROM `nss`.`rastreamento_temp` ", rsmostrar, True, True)
-        resultado = rsmostrar
         'DBA Usando tabela temporaria
         classMySQL.Executar(str_DropTable, True, True, 0)
-        Return resultado
+        Return rsmostrar
 
     End Function
     Private Function GetStringFromByteArray(ByVal pByteString() As Byte) As String
-        Dim sTemp As String = ""
         ' The bytes are UTF-8 text, as the screen's convert(... USING utf8) reads them.
-        sTemp = System.Text.Encoding.UTF8.GetString(pByteString)
-
-        GetStringFromByteArray = sTemp
+        Return System.Text.Encoding.UTF8.GetString(pByteString)
 
     End Function
     Private Function EscaparSql(ByVal valor As String) As String
@@ -262,7 +257,7 @@ Public Class frmRastreamentoNovo
         Dim rs As New ADODB.Recordset
         Dim id As Integer
         Dim str_data, str_banco, str_tabela, str_tipo, str_cod_usuario, str_login_usuario As String
-        Dim lvI As New ListViewItem
+        Dim lvI As ListViewItem
         'DBA Fazer a consulta com decode
         strSql = "SELECT id, data_hora, banco, tabela, tipo, cod_usuario, login_usuario,convert(decode(nome_computador,'<CHAVE_DECODE>') USING utf8) as nome_computador,convert(decode(mac_address,'<CHAVE_DECODE>') USING utf8) as mac_address,versao "
         strSql = strSql & "FROM nss.rastreamento "
@@ -329,8 +324,6 @@ Public Class frmRastreamentoNovo
     Private Sub lvRast_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvRast.SelectedIndexChanged
         Dim strSql As String
         Dim rs As New ADODB.Recordset
-        Dim str_descricao As String = ""
-        Dim lvI As New ListViewItem
         lvDetalhe.Items.Clear()
         If lvRast.SelectedItems.Count > 0 Then
             strSql = "SELECT convert(decode(descricao,'<CHAVE_DECODE>')USING utf8) as descri "

@@ -54,19 +54,16 @@ Public Class frmResultado
 
                     Case Keys.OemMinus
 
-                        Dim z As New Font(Me.TextBox1.Font.FontFamily, (Me.TextBox1.Font.Size - 1))
-                        Me.TextBox1.Font = z
+                        Me.TextBox1.Font = New Font(Me.TextBox1.Font.FontFamily, (Me.TextBox1.Font.Size - 1))
 
                     Case Keys.D0
 
                         ' Nine points matches the designer font size.
-                        Dim z As New Font(Me.TextBox1.Font.FontFamily, 9)
-                        Me.TextBox1.Font = z
+                        Me.TextBox1.Font = New Font(Me.TextBox1.Font.FontFamily, 9)
 
                     Case Keys.Oemplus
 
-                        Dim z As New Font(Me.TextBox1.Font.FontFamily, (Me.TextBox1.Font.Size + 1))
-                        Me.TextBox1.Font = z
+                        Me.TextBox1.Font = New Font(Me.TextBox1.Font.FontFamily, (Me.TextBox1.Font.Size + 1))
 
                 End Select
 
@@ -102,7 +99,7 @@ Public Class frmResultado
 
         Dim Texto As String = ""
 
-        Dim rst As ADODB.Recordset = New ADODB.RecordsetClass
+        Dim rst As New ADODB.Recordset
         Dim intCont, intCont2 As Integer
         For intCont = 0 To Me.consultas.Length - 1
 
@@ -119,17 +116,17 @@ Public Class frmResultado
                 ' 5, the border and header rows are both 15 characters long.
                 Texto = Texto & "┌─"
                 For intCont2 = 0 To rst.Fields.Count - 1
-                    Texto = Texto & (New String("─", CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), "─┬─", "─┐")
+                    Texto = Texto & (New String("─", largCol(intCont2))) & IIf(intCont2 < (largCol.Length - 1), "─┬─", "─┐")
                 Next intCont2
                 Texto = Texto & vbNewLine
                 Texto = Texto & "│ "
                 For intCont2 = 0 To rst.Fields.Count - 1
-                    Texto = Texto & CStr(rst.Fields(intCont2).Name.PadRight(CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
+                    Texto = Texto & rst.Fields(intCont2).Name.PadRight(largCol(intCont2)) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
                 Next intCont2
                 Texto = Texto & vbNewLine
                 Texto = Texto & "├─"
                 For intCont2 = 0 To rst.Fields.Count - 1
-                    Texto = Texto & (New String("─", CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), "─┼─", "─┤")
+                    Texto = Texto & (New String("─", largCol(intCont2))) & IIf(intCont2 < (largCol.Length - 1), "─┼─", "─┤")
                 Next intCont2
                 Texto = Texto & vbNewLine
 
@@ -164,11 +161,11 @@ Public Class frmResultado
                         Select Case rst.Fields(intCont2).Type()
                             Case ADODB.DataTypeEnum.adEmpty, ADODB.DataTypeEnum.adDate, ADODB.DataTypeEnum.adBSTR, ADODB.DataTypeEnum.adError, ADODB.DataTypeEnum.adChar, ADODB.DataTypeEnum.adWChar, ADODB.DataTypeEnum.adDBDate, ADODB.DataTypeEnum.adDBTime, ADODB.DataTypeEnum.adVarChar, ADODB.DataTypeEnum.adLongVarChar, ADODB.DataTypeEnum.adVarWChar, ADODB.DataTypeEnum.adLongVarWChar, ADODB.DataTypeEnum.adVarBinary
 
-                                Texto = Texto & CStr(strTmp.PadRight(CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
+                                Texto = Texto & strTmp.PadRight(largCol(intCont2)) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
 
                             Case ADODB.DataTypeEnum.adSmallInt, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adSingle, ADODB.DataTypeEnum.adDouble, ADODB.DataTypeEnum.adCurrency, ADODB.DataTypeEnum.adBoolean, ADODB.DataTypeEnum.adDecimal, ADODB.DataTypeEnum.adTinyInt, ADODB.DataTypeEnum.adUnsignedTinyInt, ADODB.DataTypeEnum.adUnsignedSmallInt, ADODB.DataTypeEnum.adUnsignedInt, ADODB.DataTypeEnum.adBigInt, ADODB.DataTypeEnum.adUnsignedBigInt, ADODB.DataTypeEnum.adFileTime, ADODB.DataTypeEnum.adBinary, ADODB.DataTypeEnum.adNumeric, ADODB.DataTypeEnum.adDBTimeStamp, ADODB.DataTypeEnum.adVarNumeric, ADODB.DataTypeEnum.adLongVarBinary
 
-                                Texto = Texto & CStr(strTmp.PadLeft(CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
+                                Texto = Texto & strTmp.PadLeft(largCol(intCont2)) & IIf(intCont2 < (largCol.Length - 1), " │ ", " │")
 
                             Case ADODB.DataTypeEnum.adIDispatch, ADODB.DataTypeEnum.adVariant, ADODB.DataTypeEnum.adIUnknown
 
@@ -186,7 +183,7 @@ Public Class frmResultado
                 Loop 'Próximo registro
                 Texto = Texto & "└─"
                 For intCont2 = 0 To rst.Fields.Count - 1
-                    Texto = Texto & (New String("─", CInt(largCol(intCont2)))) & IIf(intCont2 < (largCol.Length - 1), "─┴─", "─┘")
+                    Texto = Texto & (New String("─", largCol(intCont2))) & IIf(intCont2 < (largCol.Length - 1), "─┴─", "─┘")
                 Next intCont2
                 Texto = Texto & vbNewLine
                 ' Closing here lets the same recordset object open the next query.
@@ -263,8 +260,7 @@ Public Class frmResultado
             Try
                 ' Wheel forward grows the text and wheel back shrinks it. A zero delta keeps the
                 ' size.
-                Dim z As New Font(Me.TextBox1.Font.FontFamily, CType(IIf(e.Delta < 0, (Me.TextBox1.Font.Size - 1), IIf(e.Delta > 0, (Me.TextBox1.Font.Size + 1), Me.TextBox1.Font.Size)), Single))
-                Me.TextBox1.Font = z
+                Me.TextBox1.Font = New Font(Me.TextBox1.Font.FontFamily, CType(IIf(e.Delta < 0, (Me.TextBox1.Font.Size - 1), IIf(e.Delta > 0, (Me.TextBox1.Font.Size + 1), Me.TextBox1.Font.Size)), Single))
             Catch ex As Exception
 
             End Try

@@ -33,7 +33,7 @@ Public Class modLocal
                 .ProgressBar.Increment(1)
 
                 If Percentural IsNot Nothing Then
-                    Percentural.Text = Format(Fix(System.Convert.ToDouble(.ProgressBar.Value * 100) / .ProgressBar.Maximum), "###0") & "%"
+                    Percentural.Text = Format(Fix(.ProgressBar.Value * 100 / .ProgressBar.Maximum), "###0") & "%"
                     Percentural.Owner.Refresh()
                 End If
 

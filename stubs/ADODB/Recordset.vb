@@ -68,13 +68,6 @@ Public Class Recordset
     End Function
 End Class
 
-''' <summary>
-''' ADO's creatable class; the same recordset.
-''' </summary>
-Public Class RecordsetClass
-    Inherits Recordset
-End Class
-
 Public Class Fields
     Private pRs As Recordset
 
