@@ -213,7 +213,6 @@ Public Class frmCadastroPermissaoMenu
     End Sub
 
     Private Sub getTreeFromMenu(ByRef pTreeView As TreeView, ByRef pMenuStrip As MenuStrip)
-        Dim enumMenuTop As System.Collections.IEnumerator
         Dim tn As TreeNode
         Dim tmi As ToolStripMenuItem
 
@@ -222,83 +221,53 @@ Public Class frmCadastroPermissaoMenu
         ' the current menu order and shift if menu items are added or reordered.
         contTag = 1
 
-        Try
-            enumMenuTop = pMenuStrip.Items.GetEnumerator
-
-            While enumMenuTop.MoveNext
-                tmi = enumMenuTop.Current
-                ' Top-level tags are given only after getChildNodes has numbered the whole
-                ' submenu, so a top item gets a higher tag than its children. For example, a top
-                ' item A with children A1 and A2 gives A1=1, A2=2 and A=3. Deeper items get their
-                ' tag before their children.
-                tn = New TreeNode(Replace(Replace(tmi.Text, "&", ""), "...", ""))
-                tn.Name = tmi.Name
-                getChildNodes(tmi, tn)
-                tn.Tag = contTag
-                contTag += 1
-                pTreeView.Nodes.Add(tn)
-            End While
-        Finally
-            If TypeOf enumMenuTop Is IDisposable Then
-                TryCast(enumMenuTop, IDisposable).Dispose()
-            End If
-        End Try
+        For Each tmi In pMenuStrip.Items
+            ' Top-level tags are given only after getChildNodes has numbered the whole
+            ' submenu, so a top item gets a higher tag than its children. For example, a top
+            ' item A with children A1 and A2 gives A1=1, A2=2 and A=3. Deeper items get their
+            ' tag before their children.
+            tn = New TreeNode(Replace(Replace(tmi.Text, "&", ""), "...", ""))
+            tn.Name = tmi.Name
+            getChildNodes(tmi, tn)
+            tn.Tag = contTag
+            contTag += 1
+            pTreeView.Nodes.Add(tn)
+        Next
     End Sub
 
     Private Sub getChildNodes(ByVal mi As ToolStripDropDownItem, ByVal tn As TreeNode)
-        Dim enumNodes As System.Collections.IEnumerator
         Dim item As Object
 
-        Try
-            enumNodes = mi.DropDownItems.GetEnumerator
+        For Each item In mi.DropDownItems
+            If TypeOf item Is ToolStripSeparator Then
+                ' Separators are also saved as rows, under the separator's own Name.
+                Dim sep As New TreeNode("–––––––––––––––––––––––––")
+                sep.Name = item.name
+                sep.Tag = contTag
+                contTag += 1
+                tn.Nodes.Add(sep)
+            Else
+                ' Drops "&" mnemonic markers and "...", so "&Abrir..." is shown as "Abrir".
+                ' The menu item's Name is kept as the key that saved rows are matched on.
+                Dim tmp As New TreeNode(Replace(Replace(item.Text, "&", ""), "...", ""))
+                tmp.Name = item.name
+                tmp.Tag = contTag
+                contTag += 1
+                tn.Nodes.Add(tmp)
 
-            While enumNodes.MoveNext
-                item = enumNodes.Current
-
-                If TypeOf item Is ToolStripSeparator Then
-                    ' Separators are also saved as rows, under the separator's own Name.
-                    Dim sep As New TreeNode("–––––––––––––––––––––––––")
-                    sep.Name = item.name
-                    sep.Tag = contTag
-                    contTag += 1
-                    tn.Nodes.Add(sep)
-                Else
-                    ' Drops "&" mnemonic markers and "...", so "&Abrir..." is shown as "Abrir".
-                    ' The menu item's Name is kept as the key that saved rows are matched on.
-                    Dim tmp As New TreeNode(Replace(Replace(item.Text, "&", ""), "...", ""))
-                    tmp.Name = item.name
-                    tmp.Tag = contTag
-                    contTag += 1
-                    tn.Nodes.Add(tmp)
-
-                    getChildNodes(item, tmp)
-                End If
-            End While
-        Finally
-            If TypeOf enumNodes Is IDisposable Then
-                TryCast(enumNodes, IDisposable).Dispose()
+                getChildNodes(item, tmp)
             End If
-        End Try
+        Next
     End Sub
 
     Private Sub SaveTree(ByVal nodes As TreeNodeCollection)
-        Dim enumNodes As System.Collections.IEnumerator
         Dim tn As TreeNode
         Dim idSistema As Integer = classPrincipal.intIdSistema
 
-        Try
-            enumNodes = nodes.GetEnumerator
-
-            While enumNodes.MoveNext
-                tn = enumNodes.Current
-                Me.SaveNode(tn, idSistema)
-                Me.SaveTree(tn.Nodes)
-            End While
-        Finally
-            If TypeOf enumNodes Is IDisposable Then
-                TryCast(enumNodes, IDisposable).Dispose()
-            End If
-        End Try
+        For Each tn In nodes
+            Me.SaveNode(tn, idSistema)
+            Me.SaveTree(tn.Nodes)
+        Next
     End Sub
 
     Private Sub SaveNode(ByVal Node As TreeNode, ByVal pIdSistema As Integer)
@@ -337,22 +306,12 @@ Public Class frmCadastroPermissaoMenu
     End Sub
 
     Private Sub getTree(ByVal nodes As TreeNodeCollection, ByVal nodeName As String, ByVal nodeVisible As Boolean)
-        Dim enumNodes As System.Collections.IEnumerator
         Dim tn As TreeNode
 
-        Try
-            enumNodes = nodes.GetEnumerator
-
-            While enumNodes.MoveNext
-                tn = enumNodes.Current
-                Me.getNode(tn, nodeName, nodeVisible)
-                Me.getTree(tn.Nodes, nodeName, nodeVisible)
-            End While
-        Finally
-            If TypeOf enumNodes Is IDisposable Then
-                TryCast(enumNodes, IDisposable).Dispose()
-            End If
-        End Try
+        For Each tn In nodes
+            Me.getNode(tn, nodeName, nodeVisible)
+            Me.getTree(tn.Nodes, nodeName, nodeVisible)
+        Next
     End Sub
 
     Private Sub getNode(ByVal Node As TreeNode, ByVal nodeName As String, ByVal nodeVisible As Boolean)
@@ -414,22 +373,12 @@ Public Class frmCadastroPermissaoMenu
     End Sub
 
     Private Sub SelectAllTreeViewNodes(ByVal nodes As TreeNodeCollection, ByVal pSelect As Boolean)
-        Dim enumNodes As System.Collections.IEnumerator
         Dim tn As TreeNode
 
-        Try
-            enumNodes = nodes.GetEnumerator
-
-            While enumNodes.MoveNext
-                tn = enumNodes.Current
-                Me.SelectAllTreeViewDrillDownNodes(tn, pSelect)
-                Me.SelectAllTreeViewNodes(tn.Nodes, pSelect)
-            End While
-        Finally
-            If TypeOf enumNodes Is IDisposable Then
-                TryCast(enumNodes, IDisposable).Dispose()
-            End If
-        End Try
+        For Each tn In nodes
+            Me.SelectAllTreeViewDrillDownNodes(tn, pSelect)
+            Me.SelectAllTreeViewNodes(tn.Nodes, pSelect)
+        Next
     End Sub
 
     Private Sub SelectAllTreeViewDrillDownNodes(ByVal Node As TreeNode, ByVal pSelect As Boolean)
@@ -502,24 +451,15 @@ Public Class frmCadastroPermissaoMenu
     ''' exactly once. Upward propagation stays off until the whole subtree is done.
     ''' </summary>
     Private Sub CheckAllChildren(ByVal tn As TreeNode, ByVal bCheck As Boolean)
-        Dim eNode As IEnumerator = Nothing
         Dim thisNode As TreeNode
 
         bParentTrigger = False
-        Try
-            eNode = tn.Nodes.GetEnumerator()
-            While eNode.MoveNext()
-                thisNode = eNode.Current
-                bChildTrigger = False
-                thisNode.Checked = bCheck
-                bChildTrigger = True
-                CheckAllChildren(thisNode, bCheck)
-            End While
-        Finally
-            If TypeOf eNode Is IDisposable Then
-                TryCast(eNode, IDisposable).Dispose()
-            End If
-        End Try
+        For Each thisNode In tn.Nodes
+            bChildTrigger = False
+            thisNode.Checked = bCheck
+            bChildTrigger = True
+            CheckAllChildren(thisNode, bCheck)
+        Next
         bParentTrigger = True
     End Sub
 
